@@ -102,7 +102,7 @@ Public Class frmMain
         End Try
     End Sub
 
-    Private Sub lnkElnoVel_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkElnoVel.LinkClicked
+    Private Sub lnkElnoVel_LinkClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lnkElnoVel.LinkClicked, MenuItem5.Click
         System.Diagnostics.Process.Start("http://www.elnovel.example")
     End Sub
 
