@@ -23,15 +23,15 @@ Public Class MainWindowTests
 
     ''' <summary>Answers the next modal forms in order, one action each; returns their captions.</summary>
     Private Function Answer(ParamArray acts() As Action(Of Form)) As List(Of String)
-        Dim seen As New List(Of Form), captions As New List(Of String)
+        Dim seen = Application.OpenForms.Cast(Of Form)().ToList(), captions As New List(Of String)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                       If f.Modal AndAlso Not seen.Contains(f) AndAlso seen.Count < acts.Length Then
+                                       If f.Visible AndAlso f.Modal AndAlso Not seen.Contains(f) AndAlso captions.Count < acts.Length Then
                                            seen.Add(f)
                                            captions.Add(f.Text)
-                                           If seen.Count = acts.Length Then timer.Stop()
-                                           acts(seen.Count - 1)(f)
+                                           If captions.Count = acts.Length Then timer.Stop()
+                                           acts(captions.Count - 1)(f)
                                            Return
                                        End If
                                    Next
