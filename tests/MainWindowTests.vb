@@ -113,9 +113,9 @@ Public Class MainWindowTests
     End Sub
 
     <Theory>
-    <InlineData(1, 1)>
-    <InlineData(300, 2)>
-    Public Sub PrintPrintsTheResultsPageByPage(lines As Integer, minPages As Integer)
+    <InlineData(1, 1, 1)>
+    <InlineData(300, 2, 300)>
+    Public Sub PrintPrintsTheResultsPageByPage(lines As Integer, minPages As Integer, maxPages As Integer)
         main.lblResults.Text = String.Concat(Enumerable.Repeat("LS1: ENGINE GAS, 8 CYL, 5.7L" & vbCrLf, lines))
         Dim pages As Integer, more As Boolean
         AddHandler main.pDoc.PrintPage, Sub(s, e)
@@ -125,7 +125,7 @@ Public Class MainWindowTests
         Answer(Press("OK"))
         main.mnuPrint.PerformClick()
         Assert.False(more)
-        If minPages = 1 Then Assert.Equal(1, pages) Else Assert.InRange(pages, minPages, lines)
+        Assert.InRange(pages, minPages, maxPages)
     End Sub
 
     <Theory>
