@@ -16,7 +16,7 @@ Public Class frmMain
 #Region " Windows Form Designer generated code "
 
     'References winmm.dll for MCI functions
-    Public Declare Auto Function mciSendString Lib "Winmm.dll" (ByVal lpstrCommand As String, ByVal lpstrReturnString As String, ByVal uReturnLength As Long, ByVal hwndCallback As Long) As Integer
+    Public Declare Auto Function mciSendString Lib "Winmm.dll" (ByVal lpstrCommand As String, ByVal lpstrReturnString As String, ByVal uReturnLength As Integer, ByVal hwndCallback As IntPtr) As Integer
 
     ''' <summary>
     ''' This file is parsed as an XML document, not loaded as a library. The relative path resolves
@@ -55,6 +55,7 @@ Public Class frmMain
     Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
         Dim frmAbout As New frmAbout()
         frmAbout.ShowDialog(Me)
+        frmAbout.Dispose()
     End Sub
 
     Private Sub mnuSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSearch.Click
@@ -64,7 +65,7 @@ Public Class frmMain
         If (frmSearch.ShowDialog() = 1) Then
             ' XPathSearch shows the match list itself. Picked entries reach lblResults through
             ' frmList.
-            Dim strResults As String = XPathSearch(m_nav, "//rpo[contains(text(),'" & UCase(frmSearch.txtSearch.Text) & "')]")
+            Dim strResults As String = XPathSearch(m_nav, "//rpo[contains(text(),concat('" & Replace(UCase(frmSearch.txtSearch.Text), "'", "',""'"",'") & "',''))]")
         End If
         ' A form shown with ShowDialog is not disposed when it closes.
         frmSearch.Dispose()
@@ -75,7 +76,7 @@ Public Class frmMain
         'look cool by referencing API's and opening up the cdrom drive.
         Try
             ' With "Wait", the call blocks until the tray has opened.
-            mciSendString("Set CDAudio Door Open Wait", CStr(0), 0, 0)
+            If mciSendString("Set CDAudio Door Open Wait", CStr(0), 0, 0) <> 0 Then Throw New ExternalException()
         Catch
             MsgBox("Sorry. You aren't cool enough to use the Elnovel Cup Holder.", MsgBoxStyle.Information, "Cup Holder Error")
         End Try
@@ -191,6 +192,7 @@ Public Class frmMain
             Else
                 MsgBox("No results found.", MsgBoxStyle.Information)
             End If
+            frmResults.Dispose()
         Catch e As Exception
             Console.WriteLine("Exception: {0}", e.ToString())
         End Try
