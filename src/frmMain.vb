@@ -60,12 +60,11 @@ Public Class frmMain
 
     Private Sub mnuSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSearch.Click
         Dim frmSearch As frmSearch = New frmSearch
-        ' 1 is DialogResult.OK. XPath contains() is case-sensitive, so the text is upper-cased
-        ' before matching.
-        If (frmSearch.ShowDialog() = 1) Then
+        ' XPath contains() is case-sensitive, so the text is upper-cased before matching.
+        If (frmSearch.ShowDialog() = DialogResult.OK) Then
             ' XPathSearch shows the match list itself. Picked entries reach lblResults through
             ' frmList.
-            Dim strResults As String = XPathSearch(m_nav, "//rpo[contains(text(),concat('" & Replace(UCase(frmSearch.txtSearch.Text), "'", "',""'"",'") & "',''))]")
+            XPathSearch(m_nav, "//rpo[contains(text(),concat('" & Replace(UCase(frmSearch.txtSearch.Text), "'", "',""'"",'") & "',''))]")
         End If
         ' A form shown with ShowDialog is not disposed when it closes.
         frmSearch.Dispose()
@@ -171,7 +170,7 @@ Public Class frmMain
         Try
             Dim returnvalue As XPathNodeIterator = myXPathNavigator.Select(xpathexpr)
             While returnvalue.MoveNext()
-                XPathQuery = returnvalue.Current.Value.ToString()
+                XPathQuery = returnvalue.Current.Value
                 Exit While
             End While
         Catch e As Exception
@@ -184,7 +183,7 @@ Public Class frmMain
             Dim returnvalue As XPathNodeIterator = myXPathNavigator.Select(xpathexpr)
             Dim frmResults As New frmList()
             While returnvalue.MoveNext()
-                frmResults.lstResults.Items.Add(returnvalue.Current.GetAttribute("code", returnvalue.Current.NamespaceURI) & ": " & returnvalue.Current.Value.ToString(), False)
+                frmResults.lstResults.Items.Add(returnvalue.Current.GetAttribute("code", returnvalue.Current.NamespaceURI) & ": " & returnvalue.Current.Value, False)
             End While
             If frmResults.lstResults.Items.Count > 0 Then
                 ' The owner must be this form, because frmList casts Owner to frmMain.
